@@ -1,0 +1,27 @@
+Imports System.Data.SqlClient
+Imports clssession
+Public Class reporterloader
+    Dim sqlctab As SqlConnection
+#Region "ConnDB"
+    Public Sub connectdb()
+        Connection.OpenConnection(sqlctab)
+    End Sub
+    ''' <summary>
+    ''' Call connectdb first, because sqlctab is only set once the connection opens.
+    ''' </summary>
+    Public Sub setactiv_user()
+
+        Dim i As Integer
+        i = 1
+        Dim sqltxt As String = "select * from activity"
+        Dim act = New SqlCommand(sqltxt, sqlctab)
+        Dim reader = act.ExecuteReader()
+        ' Only the first row is read; an empty activity table leaves activity_id at 1.
+        If reader.Read() Then
+            i = reader("id")
+        End If
+        sessioncompn.Instance.activity_id = i
+        sessioncompn.Instance.user_id = login.getinstens.user
+    End Sub
+#End Region
+End Class
