@@ -8,6 +8,8 @@ Public Class login
     Public keyEncryptr As String = "YOUR_16CHAR_KEY_"
     Public sitename As String = "http://service.example/api/"
     Dim sendre As New sendposter
+    Public Shared getinstens As login
+    Public user As String
 
     Dim chek As Integer = 0
     Dim vire As Integer = 0
@@ -102,6 +104,8 @@ Public Class login
                             Application.DoEvents()
                         End If
 
+                        getinstens = Me
+                        user = email.Text
                         Dim fa As New main
                         fa.usersdata = jsonlog.SelectToken("data")
                         fa.usersemail = email.Text

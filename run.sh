@@ -1,0 +1,18 @@
+#!/bin/bash
+# ./run.sh test: builds everything and runs all the tests. ./run.sh start: builds and starts the program.
+# Both start Xvfb where there is no display.
+set -e
+cd "$(dirname "$0")"
+export MONO_IOMAP=all
+trap 'kill $(jobs -p) 2>/dev/null || true' EXIT
+dotnet build tests -nologo -v q
+if [ -z "$DISPLAY" ]; then
+    Xvfb :97 -screen 0 1024x768x24 >/dev/null 2>&1 &
+    export DISPLAY=:97
+    sleep 1
+fi
+if [ "$1" = test ]; then
+    mono "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" tests/bin/Debug/net48/tests.dll
+else
+    mono src/bin/Debug/net48/quavevel.exe
+fi
