@@ -6,7 +6,7 @@ Imports Newtonsoft.Json
 
 Public Class login
     Public keyEncryptr As String = "YOUR_16CHAR_KEY_"
-    Public sitename As String = "http://service.example/api/"
+    Public sitename As String = System.Configuration.ConfigurationManager.AppSettings("sitename")
     Dim sendre As New sendposter
     Public Shared getinstens As login
     Public user As String

@@ -1,5 +1,18 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 Public Class JobTests
+    Implements IDisposable
+    Const Password As String = "secret1", Key As String = "YOUR_16CHAR_KEY_"
+    Const PleaseLogIn As String = "لطفا وارد نرم افزار شوید"
+    ' xunit runs in the tests' output folder; the stand-ins run in stubs/.
+    Const Stubs As String = "../../../../stubs/"
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each form In Application.OpenForms.Cast(Of Form)().ToList()
+            form.Dispose()
+        Next
+        File.Delete("loguser.data")
+    End Sub
+
     ' Pumps the message loop until the condition holds or ten seconds pass.
     Private Shared Function WaitFor(condition As Func(Of Boolean)) As Boolean
         Dim until = DateTime.Now.AddSeconds(10)
@@ -10,33 +23,200 @@ Public Class JobTests
         Return condition()
     End Function
 
+    Private Shared Function Send(page As String, json As String) As String
+        Return sendposter.send(Configuration.ConfigurationManager.AppSettings("sitename") & page, Key, json)
+    End Function
+
+    ' The last code that the site's stand-in mailed to this address.
+    Private Shared Function MailedCode(email As String) As String
+        Return File.ReadAllLines(Stubs & "mailbox.txt").Last(Function(line) line.StartsWith(email & " ")).Split(" "c)(1)
+    End Function
+
+    Private Shared Function NewEmail() As String
+        Return Guid.NewGuid().ToString("N") & "@example.com"
+    End Function
+
+    ' A confirmed account on the site's stand-in, made through the program's own sendposter.
+    Private Shared Function NewAccount() As String
+        Dim email = NewEmail()
+        Send("reg.php", "{""email"":""" & email & """,""pasword"":""" & Password & """}")
+        Send("email-ver.php", "{""email"":""" & email & """,""pasword"":""" & Password & """,""code"":""" & MailedCode(email) & """}")
+        Return email
+    End Function
+
+    Private Shared Sub WriteLoguser(email As String)
+        Dim data = "{""pasword"":""" & Password & """,""email"":""" & email & """}"
+        File.WriteAllText("loguser.data", enc.EncryptAESToString(Convert.ToBase64String(Text.Encoding.UTF8.GetBytes(data)), Key))
+    End Sub
+
+    ' The login window as the program starts it, once its version check has asked for a login.
+    Private Shared Function ReadyLogin(email As String, typed As String) As login
+        Dim form As New login
+        form.Show()
+        Assert.True(WaitFor(Function() form.lre.Text = PleaseLogIn))
+        form.email.Text = email
+        form.pasword.Text = typed
+        Return form
+    End Function
+
+    ' The login window once Button2 has registered a new e-mail, with a wrong code typed.
+    Private Shared Function Registered(email As String) As login
+        Dim form = ReadyLogin(email, Password)
+        form.Button2.PerformClick()
+        form.codevirreg.Text = "wrong"
+        Return form
+    End Function
+
+    Private Shared Function OpenedMain() As main
+        WaitFor(Function() Application.OpenForms.OfType(Of main)().Any())
+        Return Application.OpenForms.OfType(Of main)().Single()
+    End Function
+
+    <Fact>
+    Public Sub Job1_VersionThreeAsksForALogin()
+        ReadyLogin("", "")
+    End Sub
+
+    <Fact>
+    Public Sub Job2_RegisterMailsACodeAndRefusesAKnownEmail()
+        Dim email = NewEmail()
+        Dim form = Registered(email)
+        Assert.True(form.codepas.Visible)
+        Assert.Matches("^\d{6}$", MailedCode(email))
+        form.Button2.PerformClick()
+        Assert.Equal("ایمیل وارد شده قبلا ثبت نام شده است", form.lre.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Job3_TheMailedCodeSignsInAndAWrongOneIsRefused()
+        Dim email = NewEmail()
+        Dim form = Registered(email)
+        form.Button4.PerformClick()
+        Assert.Equal("کد وارد شده اشتباه می باشد", form.lre.Text)
+        form.codevirreg.Text = MailedCode(email)
+        form.Button4.PerformClick()
+        Assert.Equal(email, OpenedMain().usersemail)
+    End Sub
+
+    <Fact>
+    Public Sub Job3_AfterFiveTriesEvenTheRightCodeIsRefused()
+        Dim email = NewEmail()
+        Dim form = Registered(email)
+        For i = 1 To 5
+            form.Button4.PerformClick()
+        Next
+        form.codevirreg.Text = MailedCode(email)
+        form.Button4.PerformClick()
+        Assert.Equal("به علت وارد کردن بیش از حد امکان ارتباط وجود ندارد", form.lre.Text)
+        Assert.Empty(Application.OpenForms.OfType(Of main)())
+    End Sub
+
+    <Fact>
+    Public Sub Job4_LogInOpensMainAndAWrongPasswordOffersRecovery()
+        Dim email = NewAccount()
+        Dim form = ReadyLogin(email, "wrong-password")
+        form.Button1.PerformClick()
+        Assert.Equal("ایمیل و یا رمز اشتباه است", form.lre.Text)
+        Assert.True(form.Button3.Visible)
+        form.pasword.Text = Password
+        form.Button1.PerformClick()
+        Dim window = OpenedMain()
+        Assert.Equal(email, window.usersemail)
+        Assert.Equal("quavevel", window.usersdata(0)("keyword").ToString())
+        Assert.False(form.Visible)
+        Assert.Contains(email, Text.Encoding.UTF8.GetString(Convert.FromBase64String(enc.DecryptAESToString(File.ReadAllText("loguser.data"), Key))))
+    End Sub
+
+    <Fact>
+    Public Sub Job5_RecoveryMakesTheTypedPasswordTheNewOne()
+        Dim email = NewAccount()
+        Dim form = ReadyLogin(email, "another1")
+        form.Button1.PerformClick()
+        ' Button3 first tells in a message box that the typed password becomes the new one.
+        Dim dismiss As New Timer With {.Interval = 200, .Enabled = True}
+        AddHandler dismiss.Tick, Sub() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)?.Close()
+        form.Button3.PerformClick()
+        dismiss.Dispose()
+        Assert.True(form.codepas.Visible)
+        form.codevirreg.Text = MailedCode(email)
+        form.Button4.PerformClick()
+        Assert.Equal(email, OpenedMain().usersemail)
+        Assert.Contains("""status"":""no""", Send("log.php", "{""email"":""" & email & """,""pasword"":""" & Password & """}"))
+    End Sub
+
+    <Fact>
+    Public Sub Job6_AutoLoginSignsInAndIsDroppedOnceTheSiteRefuses()
+        WriteLoguser(NewAccount())
+        Dim form As New login
+        form.Show()
+        OpenedMain()
+        form.Dispose()
+
+        WriteLoguser(NewEmail())
+        form = New login
+        form.Show()
+        Assert.True(WaitFor(Function() form.lre.Text = "مشکل در ورود خودکار لطفا وارد شوید"))
+        Assert.Equal("", form.email.Text & form.pasword.Text)
+        Assert.False(File.Exists("loguser.data"))
+    End Sub
+
     <Fact>
     Public Sub Job8_DraggingTheTitlePanelMovesTheWindow()
-        Using form As New quavevel.login
-            form.Show()
-            Dim start = form.Location
-            Dim raise = Sub(name As String, args As MouseEventArgs) GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.Panel5, {args})
-            raise("OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0))
-            raise("OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 40, 30, 0))
-            raise("OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 40, 30, 0))
-            raise("OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 90, 90, 0))
-            Assert.Equal(New Point(start.X + 30, start.Y + 20), form.Location)
-        End Using
+        Dim form As New login
+        form.Show()
+        Dim start = form.Location
+        Dim raise = Sub(name As String, args As MouseEventArgs) GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.Panel5, {args})
+        raise("OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0))
+        raise("OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 40, 30, 0))
+        raise("OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 40, 30, 0))
+        raise("OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 90, 90, 0))
+        Assert.Equal(New Point(start.X + 30, start.Y + 20), form.Location)
     End Sub
 
     <Fact>
     Public Sub Job9_MainListsTheEntriesAndOpensReportForOne()
-        Dim window As New quavevel.main With {
+        Dim window As New main With {
             .usersemail = "a@example.com",
-            .usersdata = Newtonsoft.Json.Linq.JToken.Parse("[{""id"":7,""keyword"":""k7"",""link"":""http://l/7""},{""id"":8,""keyword"":""k8"",""link"":""http://l/8""}]")}
+            .usersdata = JToken.Parse("[{""id"":7,""keyword"":""k7"",""link"":""http://l/7""},{""id"":8,""keyword"":""k8"",""link"":""http://l/8""}]")}
         window.Show()
         Assert.Equal("a@example.com", window.Label1.Text)
         Assert.Equal(2, window.ListView1.Items.Count)
         window.ListView1.Items(1).Selected = True
         window.Button1.PerformClick()
-        Dim opened = Application.OpenForms.OfType(Of quavevel.report).Single()
+        Dim opened = Application.OpenForms.OfType(Of report).Single()
         Assert.Equal({"8", "k8", "http://l/8"}, {opened.idlink.Text, opened.Label12.Text, opened.Label13.Text})
         window.Close()
         Assert.True(WaitFor(Function() Application.OpenForms.Count = 0))
+    End Sub
+
+    <Fact>
+    Public Sub Job10_ReportAsksForADescriptionThenPostsIt()
+        WriteLoguser(NewAccount())
+        Dim form As New report
+        form.Show()
+        form.Label12.Text = "k1"
+        form.Label13.Text = "http://l/1"
+        form.Button11.PerformClick()
+        Assert.Equal("لطفا توضیحات خود در مورد لینک را وارد نمایید", form.lre.Text)
+        Dim description = Guid.NewGuid().ToString()
+        form.descreprt.Text = description
+        form.Button11.PerformClick()
+        Assert.Equal("گزارش شما ثبت و بزودی بررسی خواهد شد", form.lre.Text)
+        Dim stored = JObject.Parse(File.ReadAllLines(Stubs & "reports.txt").Last())
+        Assert.Equal({"k1", "http://l/1", description}, {stored("keyword").ToString(), stored("link").ToString(), stored("con_ref").ToString()})
+    End Sub
+
+    <Fact>
+    Public Sub Job11_CloseHidesTheReportWindow()
+        Dim form As New report
+        form.Show()
+        form.Button7.PerformClick()
+        Assert.False(form.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub Job12_SendDecodesTheRepliesLayersAndGivesZeroOnFailure()
+        Assert.Equal("3", JObject.Parse(Send("update.php", ""))("ver").ToString())
+        Assert.Equal("0", sendposter.send("http://127.0.0.1:1/update.php", Key, ""))
     End Sub
 End Class
