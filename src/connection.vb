@@ -7,7 +7,7 @@ Module Connection
     ''' </summary>
     Function OpenConnection(ByRef a As SqlConnection) As Boolean
         Try
-            sqlctab = New SqlConnection("Data Source=203.0.113.10,9999;Initial Catalog=site;User ID=site;Password=<password>")
+            sqlctab = New SqlConnection(System.Configuration.ConfigurationManager.ConnectionStrings("site").ConnectionString)
             sqlctab.Open()
             a = sqlctab
             Return True

@@ -4,6 +4,9 @@ Public Class main
     Public usersemail As String
 
     Private Sub main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Dim loader As New mainloder
+        loader.connectdb()
+        loader.setactiv_user()
         Label1.Text = usersemail
         For Each item As JToken In usersdata
             ListView1.Items.Add(New ListViewItem(New String() {item("id").ToString(), item("keyword").ToString(), item("link").ToString()}))

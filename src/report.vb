@@ -7,7 +7,9 @@ Public Class report
     End Sub
 
     Private Sub report_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-
+        Dim loader As New reporterloader
+        loader.connectdb()
+        loader.setactiv_user()
     End Sub
     ''' <summary>
     ''' DoEvents lets the status label and loading picture repaint between the blocking steps below.

@@ -21,6 +21,8 @@ Module SiteApi
 
     Sub Main(args As String())
         Dim version As String = If(args.Length > 0, args(0), "3")
+        Dim database As New Threading.Thread(AddressOf SqlServer.Serve) With {.IsBackground = True}
+        database.Start()
         Dim listener As New HttpListener()
         listener.Prefixes.Add("http://127.0.0.1:8731/api/")
         listener.Start()

@@ -44,6 +44,20 @@ Public Class JobTests
         Return email
     End Function
 
+    ' The main window, opened by logging in to a new account.
+    Private Shared Function SignedIn() As main
+        Dim email = NewAccount()
+        ReadyLogin(email, Password).Button1.PerformClick()
+        Return OpenedMain()
+    End Function
+
+    ' The report window that main opens for its second entry.
+    Private Shared Function OpenReport(window As main) As report
+        window.ListView1.Items(1).Selected = True
+        window.Button1.PerformClick()
+        Return Application.OpenForms.OfType(Of report)().Single()
+    End Function
+
     Private Shared Sub WriteLoguser(email As String)
         Dim data = "{""pasword"":""" & Password & """,""email"":""" & email & """}"
         File.WriteAllText("loguser.data", enc.EncryptAESToString(Convert.ToBase64String(Text.Encoding.UTF8.GetBytes(data)), Key))
@@ -174,28 +188,19 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job9_MainListsTheEntriesAndOpensReportForOne()
-        Dim window As New main With {
-            .usersemail = "a@example.com",
-            .usersdata = JToken.Parse("[{""id"":7,""keyword"":""k7"",""link"":""http://l/7""},{""id"":8,""keyword"":""k8"",""link"":""http://l/8""}]")}
-        window.Show()
-        Assert.Equal("a@example.com", window.Label1.Text)
-        Assert.Equal(2, window.ListView1.Items.Count)
-        window.ListView1.Items(1).Selected = True
-        window.Button1.PerformClick()
-        Dim opened = Application.OpenForms.OfType(Of report).Single()
-        Assert.Equal({"8", "k8", "http://l/8"}, {opened.idlink.Text, opened.Label12.Text, opened.Label13.Text})
+    Public Sub Job9_MainListsTheEntriesOpensReportForOneAndEndsTheProgram()
+        Dim window = SignedIn()
+        Assert.Equal(login.getinstens.user, window.Label1.Text)
+        Assert.Equal(3, window.ListView1.Items.Count)
+        Dim opened = OpenReport(window)
+        Assert.Equal({"2", "visual basic", "http://vb.example/forms"}, {opened.idlink.Text, opened.Label12.Text, opened.Label13.Text})
         window.Close()
         Assert.True(WaitFor(Function() Application.OpenForms.Count = 0))
     End Sub
 
     <Fact>
     Public Sub Job10_ReportAsksForADescriptionThenPostsIt()
-        WriteLoguser(NewAccount())
-        Dim form As New report
-        form.Show()
-        form.Label12.Text = "k1"
-        form.Label13.Text = "http://l/1"
+        Dim form = OpenReport(SignedIn())
         form.Button11.PerformClick()
         Assert.Equal("لطفا توضیحات خود در مورد لینک را وارد نمایید", form.lre.Text)
         Dim description = Guid.NewGuid().ToString()
@@ -203,13 +208,12 @@ Public Class JobTests
         form.Button11.PerformClick()
         Assert.Equal("گزارش شما ثبت و بزودی بررسی خواهد شد", form.lre.Text)
         Dim stored = JObject.Parse(File.ReadAllLines(Stubs & "reports.txt").Last())
-        Assert.Equal({"k1", "http://l/1", description}, {stored("keyword").ToString(), stored("link").ToString(), stored("con_ref").ToString()})
+        Assert.Equal({login.getinstens.user, "visual basic", "http://vb.example/forms", description}, {stored("email").ToString(), stored("keyword").ToString(), stored("link").ToString(), stored("con_ref").ToString()})
     End Sub
 
     <Fact>
     Public Sub Job11_CloseHidesTheReportWindow()
-        Dim form As New report
-        form.Show()
+        Dim form = OpenReport(SignedIn())
         form.Button7.PerformClick()
         Assert.False(form.Visible)
     End Sub
@@ -218,5 +222,37 @@ Public Class JobTests
     Public Sub Job12_SendDecodesTheRepliesLayersAndGivesZeroOnFailure()
         Assert.Equal("3", JObject.Parse(Send("update.php", ""))("ver").ToString())
         Assert.Equal("0", sendposter.send("http://127.0.0.1:1/update.php", Key, ""))
+    End Sub
+
+    <Fact>
+    Public Sub Job13_OpenConnectionIsFalseWhereNothingListens()
+        ' The program's settings in another domain, with the database on a port where nothing listens.
+        Dim setup = AppDomain.CurrentDomain.SetupInformation, config = Path.GetTempFileName()
+        File.WriteAllText(config, File.ReadAllText(setup.ConfigurationFile).Replace("127.0.0.1,14330", "127.0.0.1,1;Connect Timeout=2"))
+        setup.ConfigurationFile = config
+        Dim other = AppDomain.CreateDomain("nothing listens", Nothing, setup)
+        other.DoCallBack(AddressOf OpenConnectionHere)
+        Assert.False(CBool(other.GetData("opened")))
+        AppDomain.Unload(other)
+    End Sub
+
+    Private Shared Sub OpenConnectionHere()
+        Dim opened As SqlClient.SqlConnection = Nothing
+        AppDomain.CurrentDomain.SetData("opened", Connection.OpenConnection(opened) OrElse opened IsNot Nothing)
+    End Sub
+
+    <Fact>
+    Public Sub Job14_MainAndReportRecordTheFirstActivityAndTheUser()
+        Dim window = SignedIn()
+        Assert.Equal(4, clssession.sessioncompn.Instance.activity_id)
+        Assert.Equal(login.getinstens.user, clssession.sessioncompn.Instance.user_id)
+        Dim data = Stubs & "activity.csv", rows = File.ReadAllText(data)
+        File.WriteAllText(data, "id" & vbLf)
+        Try
+            OpenReport(window)
+            Assert.Equal(1, clssession.sessioncompn.Instance.activity_id)
+        Finally
+            File.WriteAllText(data, rows)
+        End Try
     End Sub
 End Class
