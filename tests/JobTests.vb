@@ -81,6 +81,13 @@ Public Class JobTests
         Return form
     End Function
 
+    ' The login window after Button1 has tried a wrong password for this account.
+    Private Shared Function WrongPassword(email As String) As login
+        Dim form = ReadyLogin(email, "another1")
+        form.Button1.PerformClick()
+        Return form
+    End Function
+
     Private Shared Function OpenedMain() As main
         WaitFor(Function() Application.OpenForms.OfType(Of main)().Any())
         Return Application.OpenForms.OfType(Of main)().Single()
@@ -128,8 +135,7 @@ Public Class JobTests
     <Fact>
     Public Sub Job4_LogInOpensMainAndAWrongPasswordOffersRecovery()
         Dim email = NewAccount()
-        Dim form = ReadyLogin(email, "wrong-password")
-        form.Button1.PerformClick()
+        Dim form = WrongPassword(email)
         Assert.Equal("ایمیل و یا رمز اشتباه است", form.lre.Text)
         Assert.True(form.Button3.Visible)
         form.pasword.Text = Password
@@ -144,8 +150,7 @@ Public Class JobTests
     <Fact>
     Public Sub Job5_RecoveryMakesTheTypedPasswordTheNewOne()
         Dim email = NewAccount()
-        Dim form = ReadyLogin(email, "another1")
-        form.Button1.PerformClick()
+        Dim form = WrongPassword(email)
         ' Button3 first tells in a message box that the typed password becomes the new one.
         Dim dismiss As New Timer With {.Interval = 200, .Enabled = True}
         AddHandler dismiss.Tick, Sub() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)?.Close()
