@@ -91,7 +91,7 @@ Partial Class login
         '
         Me.pasword.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
         Me.pasword.Location = New System.Drawing.Point(8, 60)
-        Me.pasword.Multiline = True
+        Me.pasword.Multiline = False
         Me.pasword.Name = "pasword"
         Me.pasword.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.pasword.RightToLeft = System.Windows.Forms.RightToLeft.No

@@ -28,9 +28,7 @@ Public Class login
                 If (pasword.Text <> "" And email.Text <> "" And pasword.Text.Length >= 6) Then
                     lre.Text = "در حال بررسی ...."
                     Application.DoEvents()
-                    Dim sendrdata As String = "{'pasword':'" + pasword.Text + "','email':'" + email.Text + "'}"
-
-                    sendrdata = sendrdata.Replace("'", Chr(34).ToString)
+                    Dim sendrdata As String = New JObject(New JProperty("pasword", pasword.Text), New JProperty("email", email.Text)).ToString(Formatting.None)
                     Dim res As String = sendposter.send(sitename & "reg.php", keyEncryptr, sendrdata)
                     Application.DoEvents()
                     Dim jsonlog As JObject = JObject.Parse(res)
@@ -81,8 +79,7 @@ Public Class login
 
                     Application.DoEvents()
                     Application.DoEvents()
-                    Dim sendrdata As String = "{'pasword':'" & pasword.Text & "','email':'" & email.Text & "'}"
-                    sendrdata = sendrdata.Replace("'", Chr(34).ToString)
+                    Dim sendrdata As String = New JObject(New JProperty("pasword", pasword.Text), New JProperty("email", email.Text)).ToString(Formatting.None)
                     Application.DoEvents()
                     Dim res As String = sendposter.send(sitename & "log.php", keyEncryptr, sendrdata)
                     Application.DoEvents()
@@ -163,8 +160,7 @@ Public Class login
                     lre.Text = "در حال بررسی ...."
                     Application.DoEvents()
 
-                    Dim sendrdata As String = "{'email':'" & email.Text & "'}"
-                    sendrdata = sendrdata.Replace("'", Chr(34).ToString)
+                    Dim sendrdata As String = New JObject(New JProperty("email", email.Text)).ToString(Formatting.None)
                     Application.DoEvents()
                     Dim res As String = sendposter.send(sitename & "pas-rec.php", keyEncryptr, sendrdata)
                     Application.DoEvents()
@@ -197,8 +193,6 @@ Public Class login
 
             lre.Text = "عدم دسترسی"
             MsgBox("عدم دسترسی")
-            End
-
 
         End Try
     End Sub
@@ -217,34 +211,38 @@ Public Class login
 
                     lre.Text = "در حال بررسی ...."
                     Application.DoEvents()
-                    Dim sendrdata As String = "{'code':'" & codevirreg.Text & "','email':'" & email.Text & "','pasword':'" & pasword.Text & "'}"
-                    sendrdata = sendrdata.Replace("'", Chr(34).ToString)
+                    Dim sendrdata As String = New JObject(New JProperty("code", codevirreg.Text), New JProperty("email", email.Text), New JProperty("pasword", pasword.Text)).ToString(Formatting.None)
                     Application.DoEvents()
 
-                    Dim res
-                    If (vire = 2) Then
-                        res = sendposter.send(sitename & "pas-ver.php", keyEncryptr, sendrdata)
-                    End If
+                    Try
+                        Dim res
+                        If (vire = 2) Then
+                            res = sendposter.send(sitename & "pas-ver.php", keyEncryptr, sendrdata)
+                        End If
 
-                    Application.DoEvents()
+                        Application.DoEvents()
 
-                    If (vire = 1) Then
-                        res = sendposter.send(sitename & "email-ver.php", keyEncryptr, sendrdata)
-                    End If
+                        If (vire = 1) Then
+                            res = sendposter.send(sitename & "email-ver.php", keyEncryptr, sendrdata)
+                        End If
 
-                    Dim jsonlog As JObject = JObject.Parse(res)
+                        Dim jsonlog As JObject = JObject.Parse(res)
 
-                    If (jsonlog.SelectToken("status") = "yes") Then
+                        If (jsonlog.SelectToken("status") = "yes") Then
 
-                        lre.Text = "با موفقیت انجام شد دوباره وارد شوید"
-                        Button1.PerformClick()
-                        codepas.Visible = False
+                            lre.Text = "با موفقیت انجام شد دوباره وارد شوید"
+                            Button1.PerformClick()
+                            codepas.Visible = False
 
-                    Else
+                        Else
 
-                        lre.Text = "کد وارد شده اشتباه می باشد"
+                            lre.Text = "کد وارد شده اشتباه می باشد"
 
-                    End If
+                        End If
+                    Catch ex As Exception
+                        lre.Text = "خطای ارتباطی"
+                        MsgBox("خطای ارتباطی")
+                    End Try
 
 
                 Else
@@ -301,7 +299,9 @@ Public Class login
 
             lre.Text = "خطای ارتباطی"
             MsgBox("خطای ارتباطی")
-
+            email.Enabled = True
+            pasword.Enabled = True
+            File.Delete("loguser.data")
         End Try
     End Sub
 

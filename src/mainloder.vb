@@ -7,9 +7,10 @@ Public Class mainloder
         Connection.OpenConnection(sqlctab)
     End Sub
     ''' <summary>
-    ''' Call connectdb first, because sqlctab is only set once the connection opens.
+    ''' Call connectdb first, because sqlctab is only set once the connection opens; without it nothing is recorded.
     ''' </summary>
     Public Sub setactiv_user()
+        If sqlctab Is Nothing Then Return
 
         Dim i As Integer
         i = 1
@@ -20,6 +21,7 @@ Public Class mainloder
         If reader.Read() Then
             i = reader("id")
         End If
+        reader.Close()
         sessioncompn.Instance.activity_id = i
         sessioncompn.Instance.user_id = login.getinstens.user
     End Sub

@@ -39,8 +39,11 @@ Public Class report
             Application.DoEvents()
 
             ' send adds the Base64 and AES layers itself, so plain JSON goes in.
-            sendposter.send(lgin.sitename & "report.php", lgin.keyEncryptr, dataHToSend)
-            lre.Text = "گزارش شما ثبت و بزودی بررسی خواهد شد"
+            If sendposter.send(lgin.sitename & "report.php", lgin.keyEncryptr, dataHToSend) = "0" Then
+                lre.Text = "خطای ارتباطی"
+            Else
+                lre.Text = "گزارش شما ثبت و بزودی بررسی خواهد شد"
+            End If
         End If
         PictureBox1.Visible = False
     End Sub

@@ -16,7 +16,7 @@ Class sendposter
             ' undo them in reverse.
             Dim data2 As String = enc.EncryptAESToString(Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(Data)), keyEncrypt)
             Application.DoEvents()
-            Dim postData As String = "Data=" + data2
+            Dim postData As String = "Data=" + WebUtility.UrlEncode(data2)
 
             Dim request As WebRequest = System.Net.WebRequest.Create(url)
             request.Method = "POST"

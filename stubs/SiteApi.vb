@@ -30,8 +30,8 @@ Module SiteApi
         Do
             Dim context = listener.GetContext()
             Try
-                ' The body is Data= and AES text over Base64 over UTF-8 JSON, not URL-encoded.
-                Dim body = New StreamReader(context.Request.InputStream).ReadToEnd().Substring(5)
+                ' The body is Data= and URL-encoded AES text over Base64 over UTF-8 JSON, decoded as a form.
+                Dim body = WebUtility.UrlDecode(New StreamReader(context.Request.InputStream).ReadToEnd().Substring(5))
                 Dim text = Encoding.UTF8.GetString(Convert.FromBase64String(enc.DecryptAESToString(body, Key)))
                 Dim reply = Answer(context.Request.Url.Segments.Last(), If(text = "", New JObject(), JObject.Parse(text)), version)
                 Dim bytes = Encoding.UTF8.GetBytes(enc.EncryptAESToString(Convert.ToBase64String(Encoding.UTF8.GetBytes(reply.ToString(Formatting.None))), Key))

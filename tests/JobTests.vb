@@ -5,8 +5,15 @@ Public Class JobTests
     Const PleaseLogIn As String = "لطفا وارد نرم افزار شوید"
     ' xunit runs in the tests' output folder; the stand-ins run in stubs/.
     Const Stubs As String = "../../../../stubs/"
+    ' Closes each message box that a form shows, so that none waits for a click.
+    ReadOnly dismiss As New Timer With {.Interval = 200, .Enabled = True}
+
+    Public Sub New()
+        AddHandler dismiss.Tick, Sub() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)?.Close()
+    End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        dismiss.Dispose()
         For Each form In Application.OpenForms.Cast(Of Form)().ToList()
             form.Dispose()
         Next
@@ -73,9 +80,10 @@ Public Class JobTests
         Return form
     End Function
 
-    ' The login window once Button2 has registered a new e-mail, with a wrong code typed.
+    ' The login window once Button2 has registered a new e-mail, with quotes and a backslash in its
+    ' password, and with a wrong code typed.
     Private Shared Function Registered(email As String) As login
-        Dim form = ReadyLogin(email, Password)
+        Dim form = ReadyLogin(email, "it's ""6"" \ long")
         form.Button2.PerformClick()
         form.codevirreg.Text = "wrong"
         Return form
@@ -94,8 +102,8 @@ Public Class JobTests
     End Function
 
     <Fact>
-    Public Sub Job1_VersionThreeAsksForALogin()
-        ReadyLogin("", "")
+    Public Sub Job1_VersionThreeAsksForALoginWithAMaskedPassword()
+        Assert.False(ReadyLogin("", "").pasword.Multiline)
     End Sub
 
     <Fact>
@@ -114,6 +122,10 @@ Public Class JobTests
         Dim form = Registered(email)
         form.Button4.PerformClick()
         Assert.Equal("کد وارد شده اشتباه می باشد", form.lre.Text)
+        form.sitename = "http://127.0.0.1:1/"
+        form.Button4.PerformClick()
+        Assert.Equal("خطای ارتباطی", form.lre.Text)
+        form.sitename = Configuration.ConfigurationManager.AppSettings("sitename")
         form.codevirreg.Text = MailedCode(email)
         form.Button4.PerformClick()
         Assert.Equal(email, OpenedMain().usersemail)
@@ -152,10 +164,7 @@ Public Class JobTests
         Dim email = NewAccount()
         Dim form = WrongPassword(email)
         ' Button3 first tells in a message box that the typed password becomes the new one.
-        Dim dismiss As New Timer With {.Interval = 200, .Enabled = True}
-        AddHandler dismiss.Tick, Sub() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)?.Close()
         form.Button3.PerformClick()
-        dismiss.Dispose()
         Assert.True(form.codepas.Visible)
         form.codevirreg.Text = MailedCode(email)
         form.Button4.PerformClick()
@@ -177,6 +186,11 @@ Public Class JobTests
         Assert.True(WaitFor(Function() form.lre.Text = "مشکل در ورود خودکار لطفا وارد شوید"))
         Assert.Equal("", form.email.Text & form.pasword.Text)
         Assert.False(File.Exists("loguser.data"))
+
+        File.WriteAllText("loguser.data", "not the program's")
+        form = New login
+        form.Show()
+        Assert.True(WaitFor(Function() form.email.Enabled AndAlso form.pasword.Enabled AndAlso Not File.Exists("loguser.data")))
     End Sub
 
     <Fact>
@@ -214,6 +228,17 @@ Public Class JobTests
         Assert.Equal("گزارش شما ثبت و بزودی بررسی خواهد شد", form.lre.Text)
         Dim stored = JObject.Parse(File.ReadAllLines(Stubs & "reports.txt").Last())
         Assert.Equal({login.getinstens.user, "visual basic", "http://vb.example/forms", description}, {stored("email").ToString(), stored("keyword").ToString(), stored("link").ToString(), stored("con_ref").ToString()})
+        ' The same report while the site's stand-in fails to store it, so that it answers an error status.
+        Dim reports = Stubs & "reports.txt"
+        File.Move(reports, reports & ".kept")
+        Directory.CreateDirectory(reports)
+        Try
+            form.Button11.PerformClick()
+            Assert.Equal("خطای ارتباطی", form.lre.Text)
+        Finally
+            Directory.Delete(reports)
+            File.Move(reports & ".kept", reports)
+        End Try
     End Sub
 
     <Fact>
@@ -230,7 +255,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job13_OpenConnectionIsFalseWhereNothingListens()
+    Public Sub Job13_OpenConnectionIsFalseAndTheLoaderRecordsNothingWhereNothingListens()
         ' The program's settings in another domain, with the database on a port where nothing listens.
         Dim setup = AppDomain.CurrentDomain.SetupInformation, config = Path.GetTempFileName()
         File.WriteAllText(config, File.ReadAllText(setup.ConfigurationFile).Replace("127.0.0.1,14330", "127.0.0.1,1;Connect Timeout=2"))
@@ -244,6 +269,10 @@ Public Class JobTests
     Private Shared Sub OpenConnectionHere()
         Dim opened As SqlClient.SqlConnection = Nothing
         AppDomain.CurrentDomain.SetData("opened", Connection.OpenConnection(opened) OrElse opened IsNot Nothing)
+        ' main's loader, as main_Load runs it, must not throw.
+        Dim loader As New mainloder
+        loader.connectdb()
+        loader.setactiv_user()
     End Sub
 
     <Fact>
