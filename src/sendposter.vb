@@ -11,28 +11,27 @@ Class sendposter
         Dim returnSend As String
         Try
             Application.DoEvents()
-            Dim de As New enc
             ' The layers are UTF-8, then Base64, then AES with keyEncrypt, and the server must
             ' undo them in reverse.
-            Dim data2 As String = enc.EncryptAESToString(Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(Data)), keyEncrypt)
+            Dim encrypted As String = enc.EncryptAESToString(Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(Data)), keyEncrypt)
             Application.DoEvents()
-            Dim postData As String = "Data=" + WebUtility.UrlEncode(data2)
+            Dim postData As String = "Data=" + WebUtility.UrlEncode(encrypted)
 
             Dim request As WebRequest = System.Net.WebRequest.Create(url)
             request.Method = "POST"
             Application.DoEvents()
 
             ' Encode the post data.
-            Dim [byte] As Byte() = System.Text.Encoding.UTF8.GetBytes(postData)
+            Dim byteArray As Byte() = System.Text.Encoding.UTF8.GetBytes(postData)
 
             ' Set the content type and length.
             request.ContentType = "application/x-www-form-urlencoded"
             ' This is the byte count, not the character count, and it is set before the request
             ' stream opens.
-            request.ContentLength = [byte].Length
+            request.ContentLength = byteArray.Length
             Dim dataStream As Stream = request.GetRequestStream()
             ' Write the bytes to the data stream
-            dataStream.Write([byte], 0, [byte].Length)
+            dataStream.Write(byteArray, 0, byteArray.Length)
             dataStream.Close()
 
 
@@ -52,8 +51,8 @@ Class sendposter
             Application.DoEvents()
 
             ' The reply uses the same layers: AES text over Base64 of UTF-8.
-            Dim deresponse As String = enc.DecryptAESToString(responseFromServer, keyEncrypt)
-            returnSend = System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(deresponse))
+            Dim decrypted As String = enc.DecryptAESToString(responseFromServer, keyEncrypt)
+            returnSend = System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(decrypted))
 
         Catch ex As Exception
             returnSend = "0"
