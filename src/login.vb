@@ -7,13 +7,11 @@ Imports Newtonsoft.Json
 Public Class login
     Public keyEncryptr As String = "YOUR_16CHAR_KEY_"
     Public sitename As String = System.Configuration.ConfigurationManager.AppSettings("sitename")
-    Dim sendre As New sendposter
     Public Shared getinstens As login
     Public user As String
 
     Dim chek As Integer = 0
     Dim vire As Integer = 0
-    Dim Aes As New enc
     Dim aouto = 0
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         '=================*****  REGISTERTION USER   *****================
@@ -91,7 +89,7 @@ Public Class login
 
                         lre.Text = "با موفقیت وارد شدید"
                         Application.DoEvents()
-                        Dim nobardesh As String = Aes.EncryptAESToString(Convert.ToBase64String(Encoding.UTF8.GetBytes(sendrdata)), keyEncryptr)
+                        Dim nobardesh As String = enc.EncryptAESToString(Convert.ToBase64String(Encoding.UTF8.GetBytes(sendrdata)), keyEncryptr)
                         Application.DoEvents()
                         If Not File.Exists("loguser.data") Then
                             Application.DoEvents()
@@ -288,7 +286,7 @@ Public Class login
             Dim sumstring As String = reder.ReadToEnd
             reder.Close()
 
-            Dim out As String = Aes.DecryptAESToString(sumstring, keyEncryptr)
+            Dim out As String = enc.DecryptAESToString(sumstring, keyEncryptr)
             Dim outa = JObject.Parse(Encoding.UTF8.GetString(Convert.FromBase64String(out)))
             email.Text = outa.SelectToken("email")
             pasword.Text = outa.SelectToken("pasword")

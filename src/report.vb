@@ -1,7 +1,6 @@
 Imports Newtonsoft.Json.Linq
 Imports System.IO
 Public Class report
-    Dim sendre As New sendposter
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
         Me.Hide()
     End Sub
@@ -20,7 +19,7 @@ Public Class report
             lre.Text = "لطفا توضیحات خود در مورد لینک را وارد نمایید"
         Else
             lre.Text = "در حال ارسال...."
-            Dim lgin As New login, enc1 As New enc
+            Dim lgin As New login
             Application.DoEvents()
             ' The path resolves against the current directory, and a missing file throws here,
             ' outside any handler.
