@@ -5,14 +5,14 @@ Imports System.Text
 Imports Newtonsoft.Json
 
 Public Class login
-    Public keyEncryptr As String = "YOUR_16CHAR_KEY_"
+    Public keyEncrypt As String = "YOUR_16CHAR_KEY_"
     Public sitename As String = System.Configuration.ConfigurationManager.AppSettings("sitename")
-    Public Shared getinstens As login
+    Public Shared instance As login
     Public user As String
 
-    Dim chek As Integer = 0
-    Dim vire As Integer = 0
-    Dim aouto = 0
+    Dim codeTries As Integer = 0
+    Dim verifyMode As Integer = 0
+    Dim autoLogin = 0
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         '=================*****  REGISTERTION USER   *****================
         Try
@@ -26,14 +26,14 @@ Public Class login
                 If (pasword.Text <> "" And email.Text <> "" And pasword.Text.Length >= 6) Then
                     lre.Text = "در حال بررسی ...."
                     Application.DoEvents()
-                    Dim sendrdata As String = New JObject(New JProperty("pasword", pasword.Text), New JProperty("email", email.Text)).ToString(Formatting.None)
-                    Dim res As String = sendposter.send(sitename & "reg.php", keyEncryptr, sendrdata)
+                    Dim requestData As String = New JObject(New JProperty("pasword", pasword.Text), New JProperty("email", email.Text)).ToString(Formatting.None)
+                    Dim res As String = sendposter.send(sitename & "reg.php", keyEncrypt, requestData)
                     Application.DoEvents()
-                    Dim jsonlog As JObject = JObject.Parse(res)
+                    Dim reply As JObject = JObject.Parse(res)
                     Application.DoEvents()
-                    If (jsonlog.SelectToken("status") = "yes") Then
+                    If (reply.SelectToken("status") = "yes") Then
                         lre.Text = "برای تایید حساب کاربری کد تایید ارسال شده به ایمیل را وارد نمایید"
-                        vire = 1
+                        verifyMode = 1
                         codepas.Visible = True
                     Else
                         lre.Text = "ایمیل وارد شده قبلا ثبت نام شده است"
@@ -77,39 +77,39 @@ Public Class login
 
                     Application.DoEvents()
                     Application.DoEvents()
-                    Dim sendrdata As String = New JObject(New JProperty("pasword", pasword.Text), New JProperty("email", email.Text)).ToString(Formatting.None)
+                    Dim requestData As String = New JObject(New JProperty("pasword", pasword.Text), New JProperty("email", email.Text)).ToString(Formatting.None)
                     Application.DoEvents()
-                    Dim res As String = sendposter.send(sitename & "log.php", keyEncryptr, sendrdata)
+                    Dim res As String = sendposter.send(sitename & "log.php", keyEncrypt, requestData)
                     Application.DoEvents()
 
-                    Dim jsonlog As JObject = JObject.Parse(res)
+                    Dim reply As JObject = JObject.Parse(res)
 
 
-                    If (jsonlog.SelectToken("status") = "yes") Then
+                    If (reply.SelectToken("status") = "yes") Then
 
                         lre.Text = "با موفقیت وارد شدید"
                         Application.DoEvents()
-                        Dim nobardesh As String = enc.EncryptAESToString(Convert.ToBase64String(Encoding.UTF8.GetBytes(sendrdata)), keyEncryptr)
+                        Dim storedLogin As String = enc.EncryptAESToString(Convert.ToBase64String(Encoding.UTF8.GetBytes(requestData)), keyEncrypt)
                         Application.DoEvents()
                         If Not File.Exists("loguser.data") Then
                             Application.DoEvents()
                             Dim objWriter As System.IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter("loguser.data", True)
-                            objWriter.WriteLine(nobardesh)
+                            objWriter.WriteLine(storedLogin)
                             objWriter.Close()
                             Application.DoEvents()
                         End If
 
-                        getinstens = Me
+                        instance = Me
                         user = email.Text
-                        Dim fa As New main
-                        fa.usersdata = jsonlog.SelectToken("data")
-                        fa.usersemail = email.Text
-                        fa.Show()
+                        Dim mainForm As New main
+                        mainForm.usersdata = reply.SelectToken("data")
+                        mainForm.usersemail = email.Text
+                        mainForm.Show()
                         Me.Hide()
 
 
-                    ElseIf (aouto = 1) Then
-                        aouto = 0
+                    ElseIf (autoLogin = 1) Then
+                        autoLogin = 0
                         pasword.Text = ""
                         email.Text = ""
                         pasword.Enabled = True
@@ -158,16 +158,16 @@ Public Class login
                     lre.Text = "در حال بررسی ...."
                     Application.DoEvents()
 
-                    Dim sendrdata As String = New JObject(New JProperty("email", email.Text)).ToString(Formatting.None)
+                    Dim requestData As String = New JObject(New JProperty("email", email.Text)).ToString(Formatting.None)
                     Application.DoEvents()
-                    Dim res As String = sendposter.send(sitename & "pas-rec.php", keyEncryptr, sendrdata)
+                    Dim res As String = sendposter.send(sitename & "pas-rec.php", keyEncrypt, requestData)
                     Application.DoEvents()
-                    Dim jsonlog As JObject = JObject.Parse(res)
+                    Dim reply As JObject = JObject.Parse(res)
 
-                    If (jsonlog.SelectToken("status") = "yes") Then
+                    If (reply.SelectToken("status") = "yes") Then
 
                         lre.Text = "برای بازیابی کد تایید ارسال شده به ایمیل را وارد نمایید"
-                        vire = 2
+                        verifyMode = 2
                         codepas.Visible = True
                         Button3.Visible = False
                     Else
@@ -197,11 +197,11 @@ Public Class login
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         PictureBox1.Visible = True
-        If (chek >= 5) Then
+        If (codeTries >= 5) Then
             lre.Text = "به علت وارد کردن بیش از حد امکان ارتباط وجود ندارد"
 
         Else
-            chek += 1
+            codeTries += 1
 
             If (ValidateEmail(email.Text)) Then
 
@@ -209,24 +209,24 @@ Public Class login
 
                     lre.Text = "در حال بررسی ...."
                     Application.DoEvents()
-                    Dim sendrdata As String = New JObject(New JProperty("code", codevirreg.Text), New JProperty("email", email.Text), New JProperty("pasword", pasword.Text)).ToString(Formatting.None)
+                    Dim requestData As String = New JObject(New JProperty("code", codevirreg.Text), New JProperty("email", email.Text), New JProperty("pasword", pasword.Text)).ToString(Formatting.None)
                     Application.DoEvents()
 
                     Try
                         Dim res
-                        If (vire = 2) Then
-                            res = sendposter.send(sitename & "pas-ver.php", keyEncryptr, sendrdata)
+                        If (verifyMode = 2) Then
+                            res = sendposter.send(sitename & "pas-ver.php", keyEncrypt, requestData)
                         End If
 
                         Application.DoEvents()
 
-                        If (vire = 1) Then
-                            res = sendposter.send(sitename & "email-ver.php", keyEncryptr, sendrdata)
+                        If (verifyMode = 1) Then
+                            res = sendposter.send(sitename & "email-ver.php", keyEncrypt, requestData)
                         End If
 
-                        Dim jsonlog As JObject = JObject.Parse(res)
+                        Dim reply As JObject = JObject.Parse(res)
 
-                        If (jsonlog.SelectToken("status") = "yes") Then
+                        If (reply.SelectToken("status") = "yes") Then
 
                             lre.Text = "با موفقیت انجام شد دوباره وارد شوید"
                             Button1.PerformClick()
@@ -281,17 +281,17 @@ Public Class login
             email.Enabled = False
             pasword.Enabled = False
             Application.DoEvents()
-            Dim reder As StreamReader = File.OpenText("loguser.data")
+            Dim reader As StreamReader = File.OpenText("loguser.data")
             Application.DoEvents()
-            Dim sumstring As String = reder.ReadToEnd
-            reder.Close()
+            Dim stored As String = reader.ReadToEnd
+            reader.Close()
 
-            Dim out As String = enc.DecryptAESToString(sumstring, keyEncryptr)
-            Dim outa = JObject.Parse(Encoding.UTF8.GetString(Convert.FromBase64String(out)))
-            email.Text = outa.SelectToken("email")
-            pasword.Text = outa.SelectToken("pasword")
+            Dim decrypted As String = enc.DecryptAESToString(stored, keyEncrypt)
+            Dim saved = JObject.Parse(Encoding.UTF8.GetString(Convert.FromBase64String(decrypted)))
+            email.Text = saved.SelectToken("email")
+            pasword.Text = saved.SelectToken("pasword")
 
-            aouto = 1
+            autoLogin = 1
             Button1.PerformClick()
         Catch ex As Exception
 
@@ -314,11 +314,11 @@ Public Class login
             Application.DoEvents()
             lre.Text = "درحال بررسی وضعیت حساب"
             Application.DoEvents()
-            Dim res As String = sendposter.send(sitename & "update.php", keyEncryptr, "")
+            Dim res As String = sendposter.send(sitename & "update.php", keyEncrypt, "")
             Application.DoEvents()
-            Dim jsonlog As JObject = JObject.Parse(res)
+            Dim reply As JObject = JObject.Parse(res)
             lre.Text = ""
-            If (jsonlog.SelectToken("ver") = "3") Then
+            If (reply.SelectToken("ver") = "3") Then
 
                 If File.Exists("loguser.data") Then
                     lre.Text = "درحال ورود خودکار"
@@ -333,7 +333,7 @@ Public Class login
 
             Else
                 MsgBox("لطفا نسخه جدید را از روی وبسایت دانلود فرمایید")
-                Dim link As String = CStr(jsonlog.SelectToken("link"))
+                Dim link As String = CStr(reply.SelectToken("link"))
                 Dim linkUri As Uri = Nothing
                 If Uri.TryCreate(link, UriKind.Absolute, linkUri) AndAlso (linkUri.Scheme = Uri.UriSchemeHttp OrElse linkUri.Scheme = Uri.UriSchemeHttps) Then
                     Process.Start(linkUri.AbsoluteUri)

@@ -16,11 +16,11 @@ Public Class main
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If ListView1.SelectedItems.Count = 0 Then Return
         Dim entry As ListViewItem = ListView1.SelectedItems(0)
-        Dim fa As New report
-        fa.idlink.Text = entry.SubItems(0).Text
-        fa.Label12.Text = entry.SubItems(1).Text
-        fa.Label13.Text = entry.SubItems(2).Text
-        fa.Show()
+        Dim reportForm As New report
+        reportForm.idlink.Text = entry.SubItems(0).Text
+        reportForm.Label12.Text = entry.SubItems(1).Text
+        reportForm.Label13.Text = entry.SubItems(2).Text
+        reportForm.Show()
     End Sub
 
     ' login is only hidden, so closing this window ends the program.

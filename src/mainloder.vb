@@ -23,7 +23,7 @@ Public Class mainloder
         End If
         reader.Close()
         sessioncompn.Instance.activity_id = i
-        sessioncompn.Instance.user_id = login.getinstens.user
+        sessioncompn.Instance.user_id = login.instance.user
     End Sub
 #End Region
 End Class

@@ -209,7 +209,7 @@ Public Class JobTests
     <Fact>
     Public Sub Job9_MainListsTheEntriesOpensReportForOneAndEndsTheProgram()
         Dim window = SignedIn()
-        Assert.Equal(login.getinstens.user, window.Label1.Text)
+        Assert.Equal(login.instance.user, window.Label1.Text)
         Assert.Equal(3, window.ListView1.Items.Count)
         Dim opened = OpenReport(window)
         Assert.Equal({"2", "visual basic", "http://vb.example/forms"}, {opened.idlink.Text, opened.Label12.Text, opened.Label13.Text})
@@ -227,7 +227,7 @@ Public Class JobTests
         form.Button11.PerformClick()
         Assert.Equal("گزارش شما ثبت و بزودی بررسی خواهد شد", form.lre.Text)
         Dim stored = JObject.Parse(File.ReadAllLines(Stubs & "reports.txt").Last())
-        Assert.Equal({login.getinstens.user, "visual basic", "http://vb.example/forms", description}, {stored("email").ToString(), stored("keyword").ToString(), stored("link").ToString(), stored("con_ref").ToString()})
+        Assert.Equal({login.instance.user, "visual basic", "http://vb.example/forms", description}, {stored("email").ToString(), stored("keyword").ToString(), stored("link").ToString(), stored("con_ref").ToString()})
         ' The same report while the site's stand-in fails to store it, so that it answers an error status.
         Dim reports = Stubs & "reports.txt"
         File.Move(reports, reports & ".kept")
@@ -279,7 +279,7 @@ Public Class JobTests
     Public Sub Job14_MainAndReportRecordTheFirstActivityAndTheUser()
         Dim window = SignedIn()
         Assert.Equal(4, clssession.sessioncompn.Instance.activity_id)
-        Assert.Equal(login.getinstens.user, clssession.sessioncompn.Instance.user_id)
+        Assert.Equal(login.instance.user, clssession.sessioncompn.Instance.user_id)
         Dim data = Stubs & "activity.csv", rows = File.ReadAllText(data)
         File.WriteAllText(data, "id" & vbLf)
         Try
