@@ -1,15 +1,15 @@
 Imports System.Data.SqlClient
 Imports clssession
 Module Connection
-    Dim sqlctab As SqlConnection
+    Dim dbConnection As SqlConnection
     ''' <summary>
-    ''' Returns False on any failure and leaves a unchanged; True means a holds the open connection.
+    ''' Returns False on any failure and leaves target unchanged; True means target holds the open connection.
     ''' </summary>
-    Function OpenConnection(ByRef a As SqlConnection) As Boolean
+    Function OpenConnection(ByRef target As SqlConnection) As Boolean
         Try
-            sqlctab = New SqlConnection(System.Configuration.ConfigurationManager.ConnectionStrings("site").ConnectionString)
-            sqlctab.Open()
-            a = sqlctab
+            dbConnection = New SqlConnection(System.Configuration.ConfigurationManager.ConnectionStrings("site").ConnectionString)
+            dbConnection.Open()
+            target = dbConnection
             Return True
         Catch ex As Exception
             Return False

@@ -1,22 +1,22 @@
 Imports System.Data.SqlClient
 Imports clssession
 Public Class reporterloader
-    Dim sqlctab As SqlConnection
+    Dim dbConnection As SqlConnection
 #Region "ConnDB"
     Public Sub connectdb()
-        Connection.OpenConnection(sqlctab)
+        Connection.OpenConnection(dbConnection)
     End Sub
     ''' <summary>
-    ''' Call connectdb first, because sqlctab is only set once the connection opens; without it nothing is recorded.
+    ''' Call connectdb first, because dbConnection is only set once the connection opens; without it nothing is recorded.
     ''' </summary>
     Public Sub setactiv_user()
-        If sqlctab Is Nothing Then Return
+        If dbConnection Is Nothing Then Return
 
         Dim i As Integer
         i = 1
         Dim sqltxt As String = "select * from activity"
-        Dim act = New SqlCommand(sqltxt, sqlctab)
-        Dim reader = act.ExecuteReader()
+        Dim command = New SqlCommand(sqltxt, dbConnection)
+        Dim reader = command.ExecuteReader()
         ' Only the first row is read; an empty activity table leaves activity_id at 1.
         If reader.Read() Then
             i = reader("id")
